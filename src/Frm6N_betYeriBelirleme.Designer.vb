@@ -1,0 +1,56 @@
+Partial Class Frm6NöbetYeriBelirleme
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ımageList1 As ImageList
+    Friend WithEvents MenuÖgrt As ContextMenuStrip
+    Friend WithEvents SabitleToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SabitiKaldirToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents MenuMüdYrd As ContextMenuStrip
+    Friend WithEvents MenuDegistir As ToolStripMenuItem
+    Friend WithEvents MenuSil As ToolStripMenuItem
+    Friend WithEvents GBoxÖgrt As GroupBox
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents GroupBox7 As GroupBox
+    Friend WithEvents GridÖgretmenler As DataGridView
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents GBoxNöbetYerleriÖgrt As GroupBox
+    Friend WithEvents BtnYukariPAZ As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiPAZ As System.Windows.Forms.Button
+    Friend WithEvents BtnYukariCMT As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiCMT As System.Windows.Forms.Button
+    Friend WithEvents BtnYukariCUM As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiCUM As System.Windows.Forms.Button
+    Friend WithEvents BtnYukariPER As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiPER As System.Windows.Forms.Button
+    Friend WithEvents BtnYukariCAR As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiCAR As System.Windows.Forms.Button
+    Friend WithEvents BtnYukariSAL As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiSAL As System.Windows.Forms.Button
+    Friend WithEvents BtnYukariPZT As System.Windows.Forms.Button
+    Friend WithEvents BtnAsagiPZT As System.Windows.Forms.Button
+    Friend WithEvents GridNöbetYerleri As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As DataGridViewTextBoxColumn
+    Friend WithEvents GBoxButonlar As GroupBox
+    Friend WithEvents BtnYukari As Button
+    Friend WithEvents BtnTemizle As Button
+    Friend WithEvents BtnAsagi As Button
+    Friend WithEvents RBTNhafta6 As RadioButton
+    Friend WithEvents RBTNhafta5 As RadioButton
+    Friend WithEvents RBTNhafta4 As RadioButton
+    Friend WithEvents BtnSilÖgrt As Button
+    Friend WithEvents RBTNhafta3 As RadioButton
+    Friend WithEvents BtnDigerHaftaAktar As Button
+    Friend WithEvents RBTNhafta2 As RadioButton
+End Class
