@@ -1,7 +1,7 @@
 Partial Public Class Frm6NöbetYeriBelirleme
     Inherits System.Windows.Forms.Form
 
-    Private Sub Frm6NöbetYeriBelirleme_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Frm6NöbetYeriBelirleme_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' 
         ' FORM BOYLARI VE DATAGRIDVIEW AYARLARI YAPILIYOR
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' 

@@ -40,7 +40,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                         Case 5 : RBTNhafta5.Enabled = True
                         Case 6 : RBTNhafta6.Enabled = True
                     End Select
-                    D = DateDiff("d", DateValue(xHaftaİlkTarih), DateValue(xHaftaSonTarih), vbSunday, 1) + 1
+                    D = DateDiff("d", DateValue(xHaftaİlkTarih), DateValue(xHaftaSonTarih), vbSunday, vbFirstJan1) + 1
                     xColumnCount = xColumnCount + 1
                 End If
                 If döngüTarihi = Convert.ToDateTime(xSontarih) Then Exit Do

@@ -186,13 +186,13 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' Tahoma must exist there.
         Dim tahoma = BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", BaseFont.IDENTITY_H, True)
 
-        Dim font16b = New Font(tahoma, 16, Font.BOLD)
-        Dim font14b = New Font(tahoma, 14, Font.BOLD)
+        Dim font16b = New Font(tahoma, 16, iTextSharp.text.Font.BOLD)
+        Dim font14b = New Font(tahoma, 14, iTextSharp.text.Font.BOLD)
         ' In this report font8 and font8b are 10 point despite their names.
-        Dim font8 = New Font(tahoma, 10, Font.NORMAL)
-        Dim font8b = New Font(tahoma, 10, Font.BOLD)
-        Dim fontN = New Font(tahoma, FontS, Font.NORMAL)
-        Dim fontB = New Font(tahoma, FontS + 1, Font.BOLD)
+        Dim font8 = New Font(tahoma, 10, iTextSharp.text.Font.NORMAL)
+        Dim font8b = New Font(tahoma, 10, iTextSharp.text.Font.BOLD)
+        Dim fontN = New Font(tahoma, FontS, iTextSharp.text.Font.NORMAL)
+        Dim fontB = New Font(tahoma, FontS + 1, iTextSharp.text.Font.BOLD)
 
 
         '########################################################################
@@ -599,13 +599,13 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         tahoma = BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", BaseFont.IDENTITY_H, True)
 
-        font16b = New Font(tahoma, 16, Font.BOLD)
-        font14b = New Font(tahoma, 14, Font.BOLD)
-        font10b = New Font(tahoma, 10, Font.BOLD)
-        font8 = New Font(tahoma, 8, Font.NORMAL)
-        font8b = New Font(tahoma, 8, Font.BOLD)
-        fontN = New Font(tahoma, FontS, Font.NORMAL)
-        fontB = New Font(tahoma, FontS + 1, Font.BOLD)
+        font16b = New Font(tahoma, 16, iTextSharp.text.Font.BOLD)
+        font14b = New Font(tahoma, 14, iTextSharp.text.Font.BOLD)
+        font10b = New Font(tahoma, 10, iTextSharp.text.Font.BOLD)
+        font8 = New Font(tahoma, 8, iTextSharp.text.Font.NORMAL)
+        font8b = New Font(tahoma, 8, iTextSharp.text.Font.BOLD)
+        fontN = New Font(tahoma, FontS, iTextSharp.text.Font.NORMAL)
+        fontB = New Font(tahoma, FontS + 1, iTextSharp.text.Font.BOLD)
 
         '########################################################################
         '########################################################################

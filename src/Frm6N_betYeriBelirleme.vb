@@ -13,7 +13,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
     ''' container so they can be disposed together with the form.
     ''' </summary>
     Private components As System.ComponentModel.IContainer
-    Friend WithEvents BtnYazİmzaSirküsü As System.Windows.Forms.Button
     Friend WithEvents Column23 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
