@@ -183,16 +183,21 @@ Partial Public Class Frm6NöbetYeriBelirleme
             Dim xilkyer As String = ""
 
             ' Each day column is rotated down one place among usable cells. LightCoral cells are
-            ' skipped as both source and target, "x" cells keep their place, and the last row's
-            ' value wraps to the top usable row. Example: rows 1 to 4 holding A, B, x, D become D,
-            ' A, x, B.
+            ' skipped as both source and target, "x" cells keep their place, and the last usable
+            ' row's value wraps to the top usable row. Example: rows 1 to 4 holding A, B, x, D become
+            ' D, A, x, B.
             For xSütun As Integer = 3 To .ColumnCount - 1
 
                 NbtGünü = .Columns(xSütun).HeaderText
 
                 xyerno = .Rows.Count - 1
                 xguincı = 1
-                xilkyer = .Rows(xyerno).Cells(xSütun).Value
+                ' Moves past trailing LightCoral and "x" rows, which keep their place. The value of the
+                ' last other row is the one that wraps to the top.
+                Do
+                    xilkyer = .Rows(xyerno).Cells(xSütun).Value
+                    If xyerno > 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += -1 Else Exit Do
+                Loop
 
                 ' xguincı is the distance from the target row xyerno up to the next source row. It
                 ' grows past skipped cells and resets to 1 after each move. Row 0 holds dates and
@@ -243,11 +248,11 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 xyerno = 1
                 xguincı = 1
-                ' Moves past leading LightCoral rows. The value of the first other row is the one
-                ' that wraps to the bottom.
+                ' Moves past leading LightCoral and "x" rows, which keep their place. The value of
+                ' the first other row is the one that wraps to the bottom.
                 Do
                     xilkyer = .Rows(xyerno).Cells(xSütun).Value
-                    If .Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Then xyerno += 1 Else Exit Do
+                    If xyerno < .Rows.Count - 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += 1 Else Exit Do
                 Loop
 
                 Do While Not (xyerno + xguincı > .Rows.Count - 1)
@@ -295,7 +300,12 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
             xyerno = .Rows.Count - 1
             xguincı = 1
-            xilkyer = .Rows(xyerno).Cells(xSütun).Value
+            ' Moves past trailing LightCoral and "x" rows, which keep their place. The value of the
+            ' last other row is the one that wraps to the top.
+            Do
+                xilkyer = .Rows(xyerno).Cells(xSütun).Value
+                If xyerno > 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += -1 Else Exit Do
+            Loop
 
             Do While xyerno - xguincı > 0
                 If Not xyerno > 0 Then Exit Do
@@ -341,7 +351,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
             xguincı = 1
             Do
                 xilkyer = .Rows(xyerno).Cells(xSütun).Value
-                If .Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Then xyerno += 1 Else Exit Do
+                If xyerno < .Rows.Count - 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += 1 Else Exit Do
             Loop
 
             Do While Not (xyerno + xguincı > .Rows.Count - 1)
