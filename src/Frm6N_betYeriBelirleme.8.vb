@@ -457,10 +457,9 @@ REFILE:
                 Dim PazarT As Date = .Rows(0).Cells(9).Value
                 Dim BasTarih As Date = Convert.ToDateTime(GridHaftalar.Rows(0).Cells(0).Value.ToString())
 
-                Dim BitTarih As String = ""
-                For k As Integer = 0 To .ColumnCount - 1
-                    BitTarih = .Rows(1).Cells(0).Value.ToString()
-                    If .Rows(1).Cells(k).Value <> "" Then BitTarih = .Rows(1).Cells(k).Value.ToString
+                Dim BitTarih As String = GridHaftalar.Rows(1).Cells(0).Value.ToString()
+                For k As Integer = 0 To GridHaftalar.ColumnCount - 1
+                    If GridHaftalar.Rows(1).Cells(k).Value <> "" Then BitTarih = GridHaftalar.Rows(1).Cells(k).Value.ToString
                 Next
                 Dim BitTarihT As Date = Convert.ToDateTime(BitTarih)
                 Dim BasTarihT As Date = BasTarih
