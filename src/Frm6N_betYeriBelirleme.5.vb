@@ -729,6 +729,11 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         raporum.Close()
 
+        ' The button checked before printing raises no CheckedChanged when it is checked again, so
+        ' all are cleared first; clearing it loads its week back on the screen.
+        For Each hafta As RadioButton In {RBTNhafta1, RBTNhafta2, RBTNhafta3, RBTNhafta4, RBTNhafta5, RBTNhafta6}
+            hafta.Checked = False
+        Next
         If RBTHftSayı = "1" Then RBTNhafta1.Checked = True
         If RBTHftSayı = "2" Then RBTNhafta2.Checked = True
         If RBTHftSayı = "3" Then RBTNhafta3.Checked = True

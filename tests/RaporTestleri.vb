@@ -20,12 +20,19 @@ Public Class RaporTestleri
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Every ticked week is printed; afterwards the screen shows the week that was selected.
+    ''' </summary>
     <Fact>
     Public Sub Tum_haftalar_her_haftanin_tablosunu_ve_aciklamalari_yazar()
         Using pencere = HaftaHazırla()
+            Tıkla(pencere.GridHaftalarDönem, 0, 2)
+            pencere.RBTNhafta1.Checked = True
             pencere.BtnYazdırTümHaftalar.PerformClick()
+            Assert.Equal("22.09.2025", pencere.GridNöbetYerleri.Rows(0).Cells(3).Value)
             Dim metin As String = RaporOku("nöbettablosu-tümhaftalar")
             Assert.Contains("2.HAFTA", metin)
+            Assert.Contains("3.HAFTA", metin)
             Assert.Contains("Ayşe Yılmaz", metin)
             Assert.Contains("Nöbet defteri her gün imzalanır.", metin)
             Assert.Contains("Hasan Çelik", metin)
