@@ -268,6 +268,10 @@ Partial Public Class Frm6NöbetYeriBelirleme
         End With
         ' Must follow the date row, since the fill reads each slot's date from row 0.
         TabloNöbetçiAl()
+        ' The week on the screen is the one that deleting the other weeks keeps.
+        For Each hafta As DataGridViewRow In GridHaftalarDönem.Rows
+            If hafta.Cells(2).Value = ilkTRH Then HaftaAdi = hafta.Cells(1).Value
+        Next
     End Sub
 
     ''' <summary>
