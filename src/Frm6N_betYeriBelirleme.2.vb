@@ -361,14 +361,13 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     AddHandler mnuItem.Click, AddressOf mnuItemYRL_Clicked
 
                     For t As Integer = 0 To .Rows.Count - 1
-                        For s As Integer = 2 To .ColumnCount - 1
+                        For s As Integer = .ColumnCount - 1 To .ColumnCount - 1
                             If .Rows(t).Cells(s).Value & "" = "" Then
                                 ' Each weekday name in column 1 is used as a field name of
                                 ' NöbetYerleriMüdYrd, so the seven names must match that table's
-                                ' column names exactly. Only empty cells are written, so for each
-                                ' record just its new column gets filled. A cell left empty by an
-                                ' earlier record's Null or empty value is filled from the current
-                                ' record instead.
+                                ' column names exactly. Only the record's new column is written;
+                                ' a cell left empty by an earlier record's Null or empty value
+                                ' stays empty.
                                 .Rows(t).Cells(s).Value = rs.Fields(.Rows(t).Cells(1).Value).Value
                             End If
                         Next

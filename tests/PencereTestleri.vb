@@ -16,6 +16,7 @@ Public Class PencereTestleri
                 Assert.Equal({"Ayşe Yılmaz", "Mehmet Şahin", "Gülşen Öztürk"}, Enumerable.Range(0, 3).Select(Function(i) .GridÖgretmenler.Rows(i).Cells(2).Value).ToArray())
                 Assert.Equal(Color.LightCoral, .GridÖgretmenler.Rows(1).DefaultCellStyle.BackColor)
                 Assert.Equal({"MY1", "MY2"}, .MenuMüdYrdYerlestir.Items.Cast(Of ToolStripItem).Select(Function(m) m.Text).ToArray())
+                Assert.Equal({"CUMA", "", "Ali Erdem"}, Enumerable.Range(1, 3).Select(Function(i) .GridMüdYrd.Rows(4).Cells(i).Value & "").ToArray())
                 Assert.Equal({"Zeynep Koç", "Ali Erdem"}, .MenuDegistir.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text).ToArray())
             End With
         End Using

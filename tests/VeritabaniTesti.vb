@@ -54,7 +54,8 @@ Public MustInherit Class VeritabaniTesti
     ''' <summary>
     ''' A school whose term runs from Wednesday 17.09.2025 to 31.10.2025: BAHÇE with two slots on
     ''' weekdays (codes 11, 12), KANTİN with one on Monday and Wednesday (21), three teachers, two
-    ''' of them with a saved duty (Mehmet's SABİT), the principal, two assistant principals.
+    ''' of them with a saved duty (Mehmet's SABİT), the principal, two assistant principals (list
+    ''' MY1 has no one on Friday).
     ''' </summary>
     Protected Shared Sub OkulEkle()
         Ekle("Kurum", "okuladı", "ATATÜRK LİSESİ", "müdür", "Hasan Çelik", "bastarih", "17.09.2025", "bittarih", "31.10.2025")
@@ -68,7 +69,7 @@ Public MustInherit Class VeritabaniTesti
         Ekle("Ögretmenler", "kod", "203", "adsoyad", "Ali Erdem", "görev", "Müdür Yardımcısı")
         Ekle("Nöbetler", "kod", "101", "adsoyad", "Ayşe Yılmaz", "nöbetgünü", "PAZARTESİ", "nyeri", "1) BAHÇE", "ndurum", "DÖNERLİ", "nkodu", "11")
         Ekle("Nöbetler", "kod", "102", "adsoyad", "Mehmet Şahin", "nöbetgünü", "SALI", "nyeri", "1) BAHÇE", "ndurum", "SABİT", "nkodu", "12")
-        Ekle("NöbetYerleriMüdYrd", "sıra", "1", "PAZARTESİ", "Zeynep Koç", "SALI", "Ali Erdem", "ÇARŞAMBA", "Zeynep Koç", "PERŞEMBE", "Ali Erdem", "CUMA", "Zeynep Koç")
+        Ekle("NöbetYerleriMüdYrd", "sıra", "1", "PAZARTESİ", "Zeynep Koç", "SALI", "Ali Erdem", "ÇARŞAMBA", "Zeynep Koç", "PERŞEMBE", "Ali Erdem")
         Ekle("NöbetYerleriMüdYrd", "sıra", "2", "PAZARTESİ", "Ali Erdem", "SALI", "Zeynep Koç", "ÇARŞAMBA", "Ali Erdem", "PERŞEMBE", "Zeynep Koç", "CUMA", "Ali Erdem")
         Ekle("nöbetaçıklama", "sıra", "1", "v1", "Nöbet defteri her gün imzalanır.")
     End Sub
