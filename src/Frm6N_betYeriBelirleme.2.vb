@@ -16,7 +16,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         KurumBilgileriYükleme()
         ' DönemHaftalarıDüzenle reads KurumBasTarih and KurumBitTarih, so these must be set by
-        ' this point. With an empty start date it shows a message and adds no weeks.
+        ' this point. With an empty start or end date it shows a message and adds no weeks.
         DönemHaftalarıDüzenle()
         NöbetYerleriEkle()
 
@@ -86,7 +86,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         With GridHaftalarDönem
             '                '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
-            If KurumBasTarih = "" Then
+            If KurumBasTarih = "" Or KurumBitTarih = "" Then
                 MessageBox.Show("Kurum bilgi girişi bölümünden okulun açıldığı günü ve kapandığı günü belirleyiniz.")
                 Exit Sub
             End If
@@ -94,8 +94,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
             '               '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
 
             Dim bastarih As Date = Convert.ToDateTime(KurumBasTarih)
-            ' Only KurumBasTarih is checked for an empty value above. KurumBitTarih must also hold
-            ' a parsable date, or Convert.ToDateTime throws here.
             Dim bittarih As Date = Convert.ToDateTime(KurumBitTarih)
             Dim istarih As Date
             Dim pztsibaşi As Date
