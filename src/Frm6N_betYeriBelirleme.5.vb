@@ -106,19 +106,15 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Dim DsyGzm As String
 
 
-        ' Picks the output name nöbettablosuN.pdf, starting at N = 0. An existing file is opened,
-        ' its process killed and the file deleted. Any exception on the way, such as a file held
-        ' open by a viewer, moves on to the next N. The loop ends at the first name that did not
-        ' exist or could be deleted.
+        ' Picks the output name nöbettablosuN.pdf, starting at N = 0. An existing file is deleted.
+        ' Any exception on the way, such as a file held open by a viewer, moves on to the next N.
+        ' The loop ends at the first name that did not exist or could be deleted.
         Do
 10:         DsyGzm = Application.StartupPath & "\" & RpDsyAdı & I & ".pdf"
 
             Try
 
                 If File.Exists(DsyGzm) Then
-
-                    Dim pro As Process = Process.Start(DsyGzm)
-                    pro.Kill()
 
                     File.Delete(DsyGzm)
 
@@ -543,9 +539,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
             Try
 
                 If File.Exists(DsyGzm) Then
-
-                    Dim pro As Process = Process.Start(DsyGzm)
-                    pro.Kill()
 
                     File.Delete(DsyGzm)
 

@@ -16,15 +16,12 @@ Partial Public Class Frm6NöbetYeriBelirleme
 10:
         dosyaAdı = Application.StartupPath & "\" & dosyahedef & dosyasayısı & ".pdf"
         Try
-            ' If this file name already exists, the old copy is started, that process is killed
-            ' and the file deleted. Any exception in this block, such as a file still held open by
-            ' a viewer, adds one to the counter and retries with the next name. For example,
+            ' If this file name already exists, the old copy is deleted. Any exception in this
+            ' block, such as a file still held open by a viewer, adds one to the counter and
+            ' retries with the next name. For example,
             ' nöbetdefteri0.pdf is followed by nöbetdefteri1.pdf.
             yeni = File.Exists(dosyaAdı)
             If yeni Then
-                Dim yenidosya As Process
-                yenidosya = Process.Start(dosyaAdı)
-                yenidosya.Kill()
                 File.Delete(dosyaAdı)
             End If
         Catch ex As Exception

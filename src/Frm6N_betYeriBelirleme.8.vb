@@ -143,8 +143,6 @@ REFILE:
         Try
             FileExists = File.Exists(PDFPath)
             If FileExists = True Then
-                Dim x = Process.Start(PDFPath)
-                x.Kill()
                 File.Delete(PDFPath)
             End If
 
