@@ -25,7 +25,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 ' A week closes on its Sunday (GünNo 7, with Monday as day 1) or at the range end.
                 ' For example, Wednesday 3rd to Sunday 14th fills column 1 with 3rd–7th and column
                 ' 2 with 8th–14th.
-                If döngüTarihi = xSontarih OrElse GünNo = 7 Then
+                If döngüTarihi = xSontarih.Date OrElse GünNo = 7 Then
                     If GünNo = 1 Then xHaftaİlkTarih = döngüTarihi
                     xHaftaSonTarih = döngüTarihi
                     ' Row 0 holds each week's first date and row 1 its last, one column per week.

@@ -36,6 +36,10 @@ Public Class PencereTestleri
                 Assert.Equal("29.09.2025", .GridNöbetYerleri.Rows(0).Cells(3).Value)
                 Tıkla(.GridHaftalarDönem, 0, 2)
                 Assert.Equal("4.HAFTA", .GridHaftalar.Columns(1).HeaderText)
+                ' A range whose end carries a time of day still ends with its last, partial week.
+                .HaftaYükle(#9/17/2025#, #9/23/2025 1:00:00 PM#)
+                Assert.Equal("22.09.2025-23.09.2025", .GridHaftalar.Rows(0).Cells(1).Value & "-" & .GridHaftalar.Rows(1).Cells(1).Value)
+                Assert.True(.RBTNhafta2.Enabled)
             End With
         End Using
     End Sub
