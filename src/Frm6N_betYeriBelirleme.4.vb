@@ -420,6 +420,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 NbtYeri = .Rows(.CurrentCell.RowIndex).Cells(2).Value
                 Call ÖgretmenNöbetDegistir(NbtÖgrt, "", "", "", "")
                 .Rows(.CurrentCell.RowIndex).Cells(.CurrentCell.ColumnIndex).Value = ""
+                .Rows(.CurrentCell.RowIndex).Cells(.CurrentCell.ColumnIndex).Style.BackColor = Color.White
             End If
         End With
     End Sub

@@ -70,6 +70,10 @@ Public Class PencereTestleri
                 Tıkla(.GridNöbetYerleri, 5, 3, çift:=True)
                 Assert.Equal("", .GridNöbetYerleri.Rows(3).Cells(5).Value)
                 Assert.Equal("", .GridÖgretmenler.Rows(2).Cells(3).Value)
+                ' An emptied slot is no longer pinned.
+                .BtnNöbetYerlestir.PerformClick()
+                Tıkla(.GridNöbetYerleri, 4, 2, çift:=True)
+                Assert.NotEqual(Color.LightCoral, .GridNöbetYerleri.Rows(2).Cells(4).Style.BackColor)
             End With
         End Using
     End Sub
