@@ -80,22 +80,22 @@ Public Class PencereTestleri
 
     ''' <summary>
     ''' Every day column turns one usable place; closed (X) and pinned (LightCoral) cells keep
-    ''' their place, also at the end of a column, and no teacher is lost.
+    ''' their place, also at either end of a column, and no teacher is lost.
     ''' </summary>
     <Fact>
     Public Sub Asagi_ve_yukari_dondurme_kapali_ve_sabit_yerleri_korur()
         Using pencere = PencereAç()
             With pencere.GridNöbetYerleri
-                Doldur(pencere, 3, "A", "B", "C")
+                Doldur(pencere, 3, "x", "B", "C")
                 Doldur(pencere, 4, "A", "B")
                 Doldur(pencere, 5, "D", "E", "P")
                 .Rows(3).Cells(5).Style.BackColor = Color.LightCoral
                 pencere.BtnAsagi.PerformClick()
-                Assert.Equal({"C", "A", "B"}, Sütun(pencere, 3))
+                Assert.Equal({"x", "C", "B"}, Sütun(pencere, 3))
                 Assert.Equal({"B", "A", "X"}, Sütun(pencere, 4))
                 Assert.Equal({"E", "D", "P"}, Sütun(pencere, 5))
                 pencere.BtnYukari.PerformClick()
-                Assert.Equal({"A", "B", "C"}, Sütun(pencere, 3))
+                Assert.Equal({"x", "B", "C"}, Sütun(pencere, 3))
                 Assert.Equal({"A", "B", "X"}, Sütun(pencere, 4))
                 Assert.Equal({"D", "E", "P"}, Sütun(pencere, 5))
             End With
@@ -107,12 +107,13 @@ Public Class PencereTestleri
         Using pencere = PencereAç()
             Doldur(pencere, 3, "A", "B", "C")
             Doldur(pencere, 4, "A", "B")
-            pencere.BtnAsagiPZT.PerformClick()
-            Assert.Equal({"C", "A", "B"}, Sütun(pencere, 3))
-            Assert.Equal({"A", "B", "X"}, Sütun(pencere, 4))
-            pencere.BtnYukariSAL.PerformClick()
+            Doldur(pencere, 5, "x", "F", "G")
+            pencere.BtnAsagiSAL.PerformClick()
             Assert.Equal({"B", "A", "X"}, Sütun(pencere, 4))
-            Assert.Equal({"C", "A", "B"}, Sütun(pencere, 3))
+            Assert.Equal({"A", "B", "C"}, Sütun(pencere, 3))
+            pencere.BtnYukariCAR.PerformClick()
+            Assert.Equal({"x", "G", "F"}, Sütun(pencere, 5))
+            Assert.Equal({"B", "A", "X"}, Sütun(pencere, 4))
         End Using
     End Sub
 
