@@ -602,8 +602,9 @@ sonrakiGün:
         Const GünlerinYeri = 2
 
         With GridNöbetYerleri
-            ' Clicks on the column header row carry RowIndex -1 and are ignored.
-            If e.RowIndex < 0 Then Exit Sub 'Bir sonraki olaya geç
+            ' Clicks on the column header row carry RowIndex -1, and on the row headers ColumnIndex
+            ' -1; both are ignored.
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub 'Bir sonraki olaya geç
 
             ' Selecting the clicked cell first makes right-clicks move the selection too. A
             ' DataGridView does not do this on its own, and the checks below read CurrentCell.
