@@ -485,6 +485,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
             TekNöbetTablosuMüdYrdAl()
             YazdirTekTablo(FrmTekÖgretmen.SatırYüksekligi, FrmTekÖgretmen.FontSize, FrmTekÖgretmen.HaftaSonuGöster)
         End If
+        FrmTekÖgretmen.Dispose()
 
     End Sub
 

@@ -409,7 +409,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 Call ÖgretmenNöbetDegistir(NbtÖgrt, NbtGünü, NbtYeri, NbtDrum, NbtYerKodu)
             Else
                 ' Closed places are refused with a message instead of being cleared.
-                If .Rows(.CurrentCell.RowIndex).Cells(.CurrentCell.ColumnIndex).Value = "X" Then
+                If .Rows(.CurrentCell.RowIndex).Cells(.CurrentCell.ColumnIndex).Value = "X" Or .Rows(.CurrentCell.RowIndex).Cells(.CurrentCell.ColumnIndex).Value = "x" Then
                     MsgBox("Kapalı bölge. Nöbet yerleri bölümünden nöbet yerinin nöbetçi sayısını arttırın.", MsgBoxStyle.Critical, "UYARI")
                     Exit Sub
                 End If

@@ -85,6 +85,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
             GridTarihVeriAl()
             YazdırNöbetDefteri(frm6Yazdir.SayfaNo, frm6Yazdir.HSgöster, frm6Yazdir.NBTGöster)
         End If
+        frm6Yazdir.Dispose()
     End Sub
 
     ''' <summary>

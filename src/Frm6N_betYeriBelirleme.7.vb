@@ -378,7 +378,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 'BOŞ SATIRLAR
                 For ic = 1 To 8
-                    For j = 1 To 14
+                    For j = 1 To tabloDefteri
                         tümyazı = ""
                         celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
                         celldefteri.HorizontalAlignment = 1

@@ -303,7 +303,7 @@ REFILE:
                     ' straight after this call.
                     .Rows(i).Cells(k).Value = NöbetçiÖgretmenAl(BnNbtGünü, BnNbtKodu)
 
-                    If NbtDrum = "SABİT" Then .Rows(i).Cells(k).Style.BackColor = Color.LightCoral
+                    If NbtDrum = "SABİT" Then .Rows(i).Cells(k).Style.BackColor = Color.LightCoral Else .Rows(i).Cells(k).Style.BackColor = Color.White
 
                 Next
             Next
