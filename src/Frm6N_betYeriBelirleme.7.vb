@@ -18,8 +18,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Try
             ' If this file name already exists, the old copy is deleted. Any exception in this
             ' block, such as a file still held open by a viewer, adds one to the counter and
-            ' retries with the next name. For example,
-            ' nöbetdefteri0.pdf is followed by nöbetdefteri1.pdf.
+            ' retries with the next name. For example, nöbetdefteri0.pdf is followed by
+            ' nöbetdefteri1.pdf.
             yeni = File.Exists(dosyaAdı)
             If yeni Then
                 File.Delete(dosyaAdı)
