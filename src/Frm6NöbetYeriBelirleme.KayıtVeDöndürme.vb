@@ -50,8 +50,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' string literal.
         sql1 = "delete from NöbetYeritarih where tarih='" & Replace(xNbtTarih, "'", "''") & "'" & " and yerkodu='" & Replace(xYerKodu, "'", "''") & "'"
         ' Opening the recordset runs the delete; no rows come back, so it is released without
-        ' being read. Lock type 3 is adLockOptimistic.
-        rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, 3)
+        ' being read.
+        rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         rs1 = Nothing
 
     End Sub
@@ -60,7 +60,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Dim sql1 As String
         rs1 = New ADODB.Recordset
         sql1 = "delete from NöbetYeritarih where tarih='" & Replace(xNbtTarih, "'", "''") & "'" & " and yerkodu='" & Replace(xYerKodu, "'", "''") & "'"
-        rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, 3)
+        rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         rs1 = Nothing
 
     End Sub
@@ -70,7 +70,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         sql1 = "Select * from NöbetYeritarih where tarih='" & Replace(xNbtTarih, "'", "''") & "' and yerkodu='" & Replace(xYerKodu, "'", "''") & "' and nöbetci='" & Replace(xNöbetci, "'", "''") & "'"
         rs1 = New ADODB.Recordset
-        rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, 3)
+        rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' If no row exists yet for this date, post and person, one is added. Otherwise the first
         ' match is rewritten, which in effect refreshes only the day and post name, since the
@@ -586,7 +586,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
             ' İstenilen TARİH gün olan ve sadece müdür Yardımcısı nöbetçi
             sql1 = "Select * from NöbetYeritarih where gün='" & Replace(xNbtGünü, "'", "''") & "' and yerkodu='MY' and tarih='" & xTarih & "'"
             rs1 = New ADODB.Recordset
-            rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, 3)
+            rs1.Open(sql1, conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If rs1.EOF And rs1.EOF Then
 
             Else

@@ -172,12 +172,11 @@ REFILE:
         Dim uzunluk As Integer = (doc.PageSize.Height - doc.TopMargin - doc.BottomMargin) / FontArial
         Dim tahoma As BaseFont = BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", BaseFont.IDENTITY_H, BaseFont.EMBEDDED)
 
-        ' The third Font argument is the style, where 1 is bold and 0 is normal.
-        Dim FHeader1 As Font = New Font(tahoma, 16, 1)
-        Dim FHeader2 As Font = New Font(tahoma, 14, 1)
-        Dim FHeader3 As Font = New Font(tahoma, 10, 0)
-        Dim FHeader4 As Font = New Font(tahoma, 10, 1)
-        Dim Font0Kk As Font = New Font(tahoma, FontYazı, 0)
+        Dim FHeader1 As Font = New Font(tahoma, 16, iTextSharp.text.Font.BOLD)
+        Dim FHeader2 As Font = New Font(tahoma, 14, iTextSharp.text.Font.BOLD)
+        Dim FHeader3 As Font = New Font(tahoma, 10, iTextSharp.text.Font.NORMAL)
+        Dim FHeader4 As Font = New Font(tahoma, 10, iTextSharp.text.Font.BOLD)
+        Dim Font0Kk As Font = New Font(tahoma, FontYazı, iTextSharp.text.Font.NORMAL)
 
         Dim DonemAdı As String = ""
         Dim Satır As Integer = 1
@@ -189,16 +188,16 @@ REFILE:
         Hucre = New PdfPCell(New Phrase(BaslikOku, FHeader2))
         ' 1 + 4 is middle vertical alignment in iTextSharp; HorizontalAlignment 1 centres and 0
         ' left-aligns.
-        Hucre.VerticalAlignment = 1 + 4
-        Hucre.HorizontalAlignment = 1
+        Hucre.VerticalAlignment = Element.ALIGN_MIDDLE
+        Hucre.HorizontalAlignment = Element.ALIGN_CENTER
         Hucre.MinimumHeight = 30
         Hucre.BorderWidth = 0.0F
         Tablo.AddCell(Hucre)
 
         BaslikOku = "İ M Z A   S İ R K Ü S Ü"
         Hucre = New PdfPCell(New Phrase(BaslikOku, FHeader1))
-        Hucre.VerticalAlignment = 1 + 4
-        Hucre.HorizontalAlignment = 1
+        Hucre.VerticalAlignment = Element.ALIGN_MIDDLE
+        Hucre.HorizontalAlignment = Element.ALIGN_CENTER
         Hucre.BorderWidth = 0.0F
         Hucre.MinimumHeight = 40
         Tablo.AddCell(Hucre)
@@ -244,8 +243,8 @@ REFILE:
                 NüŞBaş = .Columns(j).HeaderText & ""
 
                 Hucre = New PdfPCell(New Phrase(NüŞBaş.ToString(), FHeader4))
-                Hucre.HorizontalAlignment = 1
-                Hucre.VerticalAlignment = 1 + 4
+                Hucre.HorizontalAlignment = Element.ALIGN_CENTER
+                Hucre.VerticalAlignment = Element.ALIGN_MIDDLE
                 Hucre.MinimumHeight = 30
                 Hucre.BorderWidth = 0.2F
                 Vtablo.AddCell(Hucre)
@@ -272,8 +271,8 @@ REFILE:
                     NüŞSatır = .Rows(i).Cells(j).Value & ""
 
                     Hucre = New PdfPCell(New Phrase(NüŞSatır.ToString(), Font0Kk))
-                    Hucre.HorizontalAlignment = 0
-                    Hucre.VerticalAlignment = 1 + 4
+                    Hucre.HorizontalAlignment = Element.ALIGN_LEFT
+                    Hucre.VerticalAlignment = Element.ALIGN_MIDDLE
                     ' Each data row is at least 15 pt tall.
                     Hucre.MinimumHeight = FontArial
                     Hucre.BorderWidth = 0.2F

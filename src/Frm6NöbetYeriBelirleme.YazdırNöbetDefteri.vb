@@ -102,10 +102,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 Dim celldefteri As PdfPCell
                 tümyazı = "G Ü N L Ü K   N Ö B E T   D E F T E R İ"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma16))
-                ' For iText cells, vertical 4, 5 and 6 mean top, middle and bottom. Horizontal 0
-                ' and 1 mean left and center.
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.BorderWidth = 0
                 celldefteri.MinimumHeight = 40
                 celldefteri.Colspan = 3
@@ -114,16 +112,16 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = ""
                 tümyazı = "Okulu: " & KurumOkulAdı
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma10b))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
 
                 tümyazı = "Sayfa No:"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
@@ -132,8 +130,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 ' The integer page number is converted to text for the cell.
                 If varExcelSayfa Then tümyazı = SayfaNoSay
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma10b))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
@@ -145,8 +143,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 ' and only the last one closes the bottom. Adding or removing a cell shifts every
                 ' later row.
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidthTop = 0.2
                 celldefteri.BorderWidthLeft = 0.2
@@ -156,8 +154,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "Nöbet Tarihi:"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
@@ -165,8 +163,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 ' Date and day name share one cell on two lines.
                 tümyazı = xNöbetTarih & vbNewLine & xNöbetGünü
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7b))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
@@ -174,8 +172,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 'SATIR
                 tümyazı = StrDup(200, ".")
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidthTop = 0
                 celldefteri.BorderWidthLeft = 0.2
@@ -185,16 +183,16 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "Başlama Saati:"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
 
                 tümyazı = ".....:....."
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7b))
-                celldefteri.VerticalAlignment = 6
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_BOTTOM
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
@@ -202,8 +200,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 'SATIR
                 tümyazı = StrDup(200, ".")
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidthTop = 0
                 celldefteri.BorderWidthLeft = 0.2
@@ -213,16 +211,16 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "Bitiş Saati:"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
 
                 tümyazı = ".....:....."
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7b))
-                celldefteri.VerticalAlignment = 6
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_BOTTOM
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 pdftablodefteri.AddCell(celldefteri)
@@ -230,8 +228,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 'SATIR
                 tümyazı = StrDup(200, ".")
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidthTop = 0
                 celldefteri.BorderWidthLeft = 0.2
@@ -241,8 +239,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "ÖĞRETİM ŞEKLİ"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7b))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 celldefteri.Colspan = 2
@@ -251,8 +249,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 'SATIR
                 tümyazı = StrDup(200, ".")
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 0
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_LEFT
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidthTop = 0
                 celldefteri.BorderWidthLeft = 0.2
@@ -262,8 +260,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "[ ]SABAHÇI [ ]ÖĞLENCİ [ ]TAM GÜN"
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma7b))
-                celldefteri.VerticalAlignment = 5
-                celldefteri.HorizontalAlignment = 1
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
                 celldefteri.MinimumHeight = 20
                 celldefteri.BorderWidth = 0.2
                 celldefteri.Colspan = 2
@@ -284,8 +282,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = "NÖBETÇİ ÖĞRETMENLER HEYETİ"
                 Dim cellNöbetci As PdfPCell
                 cellNöbetci = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                cellNöbetci.HorizontalAlignment = 1
-                cellNöbetci.VerticalAlignment = 5
+                cellNöbetci.HorizontalAlignment = Element.ALIGN_CENTER
+                cellNöbetci.VerticalAlignment = Element.ALIGN_MIDDLE
                 cellNöbetci.MinimumHeight = 20
                 cellNöbetci.BorderWidth = 0
                 ' The heading spans every column, and exactly one cell follows for each column, so
@@ -306,8 +304,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     End If
 
                     cellNöbetci = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7))
-                    cellNöbetci.HorizontalAlignment = 1
-                    cellNöbetci.VerticalAlignment = 4
+                    cellNöbetci.HorizontalAlignment = Element.ALIGN_CENTER
+                    cellNöbetci.VerticalAlignment = Element.ALIGN_TOP
                     cellNöbetci.MinimumHeight = 50
                     cellNöbetci.BorderWidth = 0
                     pdftablonöbetci.AddCell(cellNöbetci)
@@ -323,8 +321,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = "DERSE GELMEYEN ÖĞRETMENLER VE DERSİ BOŞ GEÇEN SINIFLAR"
                 Dim cellteyit As PdfPCell
                 cellteyit = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                cellteyit.HorizontalAlignment = 1
-                cellteyit.VerticalAlignment = 5
+                cellteyit.HorizontalAlignment = Element.ALIGN_CENTER
+                cellteyit.VerticalAlignment = Element.ALIGN_MIDDLE
                 cellteyit.MinimumHeight = 20
                 cellteyit.BorderWidth = 0.2
                 pdftableteyit.AddCell(cellteyit)
@@ -352,8 +350,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "Derse Gelmeyen Öğretmenin Adı Soyadı"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftablodersegelmeyen.AddCell(celldefteri)
@@ -361,8 +359,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 For ic = 1 To 10
                     tümyazı = ic & ". Ders"
                     celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                    celldefteri.HorizontalAlignment = 1
-                    celldefteri.VerticalAlignment = 5
+                    celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                    celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                     celldefteri.MinimumHeight = 15
                     celldefteri.BorderWidth = 0.2
                     pdftablodersegelmeyen.AddCell(celldefteri)
@@ -370,8 +368,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "Düşünceler"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftablodersegelmeyen.AddCell(celldefteri)
@@ -381,8 +379,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     For j = 1 To tabloDefteri
                         tümyazı = ""
                         celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                        celldefteri.HorizontalAlignment = 1
-                        celldefteri.VerticalAlignment = 5
+                        celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                        celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                         celldefteri.MinimumHeight = 15
                         celldefteri.BorderWidth = 0.2
                         pdftablodersegelmeyen.AddCell(celldefteri)
@@ -399,16 +397,16 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = "Boş geçen derslerin nasıl doldurulduğu: "
                 Dim cellBoşGeçilen As PdfPCell
                 cellBoşGeçilen = New PdfPCell(New Phrase(tümyazı.ToString, tahoma8))
-                cellBoşGeçilen.HorizontalAlignment = 0
-                cellBoşGeçilen.VerticalAlignment = 5
+                cellBoşGeçilen.HorizontalAlignment = Element.ALIGN_LEFT
+                cellBoşGeçilen.VerticalAlignment = Element.ALIGN_MIDDLE
                 cellBoşGeçilen.BorderWidth = 0
                 pdftableBoşGeçilen.AddCell(cellBoşGeçilen)
 
                 For B = 1 To 4
                     tümyazı = StrDup(225, ".")
                     cellBoşGeçilen = New PdfPCell(New Phrase(tümyazı.ToString, tahoma8))
-                    cellBoşGeçilen.HorizontalAlignment = 0
-                    cellBoşGeçilen.VerticalAlignment = 5
+                    cellBoşGeçilen.HorizontalAlignment = Element.ALIGN_LEFT
+                    cellBoşGeçilen.VerticalAlignment = Element.ALIGN_MIDDLE
                     cellBoşGeçilen.BorderWidth = 0
                     pdftableBoşGeçilen.AddCell(cellBoşGeçilen)
                 Next
@@ -434,8 +432,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "DERSİNE GEÇ GİREN ÖĞRETMENİN"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 celldefteri.Colspan = tabloDefteri
@@ -443,40 +441,40 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = "Adı Soyadı"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftabloDerseGirenÖğretmen.AddCell(celldefteri)
 
                 tümyazı = "Kaç Dakika Geç Kaldığı"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftabloDerseGirenÖğretmen.AddCell(celldefteri)
 
                 tümyazı = "Geç Kaldığı Ders Saati"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftabloDerseGirenÖğretmen.AddCell(celldefteri)
 
                 tümyazı = "Dersine Geç Girdiği Sınıf"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftabloDerseGirenÖğretmen.AddCell(celldefteri)
 
                 tümyazı = "DÜŞÜNCELER"
                 celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                celldefteri.HorizontalAlignment = 1
-                celldefteri.VerticalAlignment = 5
+                celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.MinimumHeight = 15
                 celldefteri.BorderWidth = 0.2
                 pdftabloDerseGirenÖğretmen.AddCell(celldefteri)
@@ -486,8 +484,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     For j = 1 To tabloDefteri
                         tümyazı = ""
                         celldefteri = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7))
-                        celldefteri.HorizontalAlignment = 1
-                        celldefteri.VerticalAlignment = 5
+                        celldefteri.HorizontalAlignment = Element.ALIGN_CENTER
+                        celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                         celldefteri.MinimumHeight = 15
                         celldefteri.BorderWidth = 0.2
                         pdftabloDerseGirenÖğretmen.AddCell(celldefteri)
@@ -504,16 +502,16 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = "Nöbet süresince bir olay olup olmadığı, oldu ise olayın çeşidi ve alınan önlemler: "
                 Dim cellNöbetSüresinceOlay As PdfPCell
                 cellNöbetSüresinceOlay = New PdfPCell(New Phrase(tümyazı.ToString, tahoma8))
-                cellNöbetSüresinceOlay.HorizontalAlignment = 0
-                cellNöbetSüresinceOlay.VerticalAlignment = 5
+                cellNöbetSüresinceOlay.HorizontalAlignment = Element.ALIGN_LEFT
+                cellNöbetSüresinceOlay.VerticalAlignment = Element.ALIGN_MIDDLE
                 cellNöbetSüresinceOlay.BorderWidth = 0
                 pdftableNöbetSüresinceOlay.AddCell(cellNöbetSüresinceOlay)
 
                 For B = 1 To 3
                     tümyazı = StrDup(225, ".")
                     cellNöbetSüresinceOlay = New PdfPCell(New Phrase(tümyazı.ToString, tahoma8))
-                    cellNöbetSüresinceOlay.HorizontalAlignment = 0
-                    cellNöbetSüresinceOlay.VerticalAlignment = 5
+                    cellNöbetSüresinceOlay.HorizontalAlignment = Element.ALIGN_LEFT
+                    cellNöbetSüresinceOlay.VerticalAlignment = Element.ALIGN_MIDDLE
                     cellNöbetSüresinceOlay.BorderWidth = 0
                     pdftableNöbetSüresinceOlay.AddCell(cellNöbetSüresinceOlay)
                 Next
@@ -529,8 +527,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = "Yukarıdaki bilgileri içeren nöbet tutanağı tarafımızdan düzenlenmiştir."
                 Dim cellYazanlar As PdfPCell
                 cellYazanlar = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                cellYazanlar.HorizontalAlignment = 0
-                cellYazanlar.VerticalAlignment = 5
+                cellYazanlar.HorizontalAlignment = Element.ALIGN_LEFT
+                cellYazanlar.VerticalAlignment = Element.ALIGN_MIDDLE
                 cellYazanlar.MinimumHeight = 20
                 cellYazanlar.BorderWidth = 0
                 pdftableYazanlar.AddCell(cellYazanlar)
@@ -553,8 +551,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     End If
 
                     cellNöbetci = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7))
-                    cellNöbetci.HorizontalAlignment = 1
-                    cellNöbetci.VerticalAlignment = 5
+                    cellNöbetci.HorizontalAlignment = Element.ALIGN_CENTER
+                    cellNöbetci.VerticalAlignment = Element.ALIGN_MIDDLE
                     cellNöbetci.MinimumHeight = 30
                     cellNöbetci.BorderWidth = 0
                     pdftablonöbetciOnay.AddCell(cellNöbetci)
@@ -572,8 +570,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 tümyazı = "ONAY" & vbNewLine & KurumMüdür & vbNewLine & "Müdür"
                 Dim cellMüdür As PdfPCell
                 cellMüdür = New PdfPCell(New Phrase(tümyazı.ToString, tahoma7b))
-                cellMüdür.HorizontalAlignment = 1
-                cellMüdür.VerticalAlignment = 6
+                cellMüdür.HorizontalAlignment = Element.ALIGN_CENTER
+                cellMüdür.VerticalAlignment = Element.ALIGN_BOTTOM
                 cellMüdür.MinimumHeight = 30
                 cellMüdür.BorderWidth = 0
                 pdftableMüdür.AddCell(cellMüdür)

@@ -77,12 +77,12 @@ Module dön_nbt_prg_modül
     End Function
 
     ''' <summary>
-    ''' With FirstDayOfWeek 2, Monday is 1 and Sunday is 7. The local GünNo and GünAdı hide the
+    ''' With FirstDayOfWeek.Monday, Monday is 1 and Sunday is 7. The local GünNo and GünAdı hide the
     ''' module fields, so this function never changes them, unlike GünAdıAl.
     ''' </summary>
     Public Function GünAdıAlUzun(Tarihx As String)
         Dim GünNo As Integer
-        GünNo = Weekday(Tarihx, 2)
+        GünNo = Weekday(Tarihx, FirstDayOfWeek.Monday)
         Dim GünAdı As String
         GünAdı = ""
         Select Case GünNo
@@ -168,7 +168,7 @@ Module dön_nbt_prg_modül
     Public Sub KurumBilgileriYükleme()
         On Error GoTo hata
         rs = New ADODB.Recordset
-        rs.Open("select * from kurum", conn, 2, 3)
+        rs.Open("select * from kurum", conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF = True And rs.BOF = True Then GoTo 10
         rs.MoveFirst()
         Do While rs.EOF = False
@@ -256,7 +256,7 @@ hata:
         SQL_A = "select * from " & TabloAdi
 
         rs2 = New ADODB.Recordset
-        rs2.Open(SQL_A, Baglantiadi, 2, 3)
+        rs2.Open(SQL_A, Baglantiadi, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         For intI = 0 To rs2.Fields.Count - 1
             If rs2.Fields(intI).Name = KolonAdi Then
