@@ -46,11 +46,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Me.GBoxMüdYrd.Enabled = False
         With Me.GridHaftalarDönem
             If .Rows.Count <= 0 Then Exit Sub
-            Dim TrhSon As String = .Rows(0).Cells(2).Value.ToString
             Dim HaftaNo As String = ""
             Dim TrhBsl As String = ""
-            Dim N1 As Integer = 0
-            Dim N2 As Integer = 0
             RBTNenbFalse()
             'Tabloların temizlenmesi : 
             For ColN = 0 To Me.GridHaftalar.ColumnCount - 1
@@ -61,10 +58,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
             Dim Hfta As Integer = 0
             For SayN = 0 To .Rows.Count - 1
                 If .Rows(SayN).Cells(0).Value = True Then
-                    If N1 = 0 Then N1 = SayN
-                    N2 = SayN
                     ' Only the first six ticked weeks fill columns 0 to 5 and radio buttons 1 to
-                    ' 6. Later ticks are still counted in N2 but are not shown.
+                    ' 6. Later ticks are not shown.
                     If Hfta <= 5 Then
                         HaftaNo = .Rows(SayN).Cells(2).Value.ToString
                         TrhBsl = .Rows(SayN).Cells(3).Value.ToString

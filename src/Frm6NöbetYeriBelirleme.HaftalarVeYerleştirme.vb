@@ -7,7 +7,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Dim xHaftaİlkTarih As Date
         Dim xHaftaSonTarih As Date
         Dim xColumnCount As Integer
-        Dim D As Integer
         TBindex = 0
         ' Resets the week grid to two blank rows and disables all week buttons, so only weeks
         ' found in this range become selectable.
@@ -15,7 +14,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         With GridHaftalar
             xHaftaİlkTarih = xİlkTarih
             xHaftaSonTarih = xSontarih
-            döngüTarihi = Convert.ToDateTime(xİlkTarih)
+            döngüTarihi = xİlkTarih
             döngüTarihi = Format(döngüTarihi, "dd.MM.yyyy")
             GünNo = Weekday(döngüTarihi, FirstDayOfWeek.Monday)
             xHaftaİlkTarih = döngüTarihi
@@ -40,14 +39,13 @@ Partial Public Class Frm6NöbetYeriBelirleme
                         Case 5 : RBTNhafta5.Enabled = True
                         Case 6 : RBTNhafta6.Enabled = True
                     End Select
-                    D = DateDiff("d", DateValue(xHaftaİlkTarih), DateValue(xHaftaSonTarih), vbSunday, vbFirstJan1) + 1
                     xColumnCount = xColumnCount + 1
                 End If
-                If döngüTarihi = Convert.ToDateTime(xSontarih) Then Exit Do
+                If döngüTarihi = xSontarih Then Exit Do
                 döngüTarihi = DateAdd("d", 1, döngüTarihi)
                 ' Catches the case where the end date carries a time of day and never equals the
                 ' loop date exactly.
-                If döngüTarihi > Convert.ToDateTime(xSontarih) Then Exit Do
+                If döngüTarihi > xSontarih Then Exit Do
                 döngüTarihi = Format(döngüTarihi, "dd.MM.yyyy")
                 GünNo = Weekday(döngüTarihi, FirstDayOfWeek.Monday)
             Loop
@@ -103,7 +101,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         RBTNhafta6.Enabled = False
         With GridHaftalar
             .Rows.Clear()
-            Dim C As Integer = "1"
+            Dim C As Integer = 1
             Dim myArray(0) As String
             myArray(0) = C.ToString()
             .Rows.Add(myArray)
@@ -207,9 +205,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
     End Function
     Sub HaftaTarihAlMüdYrd(ByVal xilkTRH As String, ByVal xSonTRH As String)
         Dim xdate As Date
-        Dim sd As Date
         Dim xColumnCount As Integer
-        Dim XGün As String
         With GridNöbetciMüdYrd
             .Rows.Clear()
             ' With no columns or no start date, the grid is left empty.
@@ -222,16 +218,14 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 xdate = DateAdd("d", -1, xdate)
             Loop
 
-            XGün = ""
             Do
                 ' Column 0 numbers the rows from 1.
                 xColumnCount = .Rows.Count + 1
-                Dim C = xColumnCount
                 Dim myArray(0) As String
-                myArray(0) = C.ToString()
+                myArray(0) = xColumnCount.ToString()
                 .Rows.Add(myArray)
-                .Rows(C - 1).Cells(1).Value = xdate.ToShortDateString
-                .Rows(C - 1).Cells(2).Value = GünAdıAlUzun(xdate)
+                .Rows(xColumnCount - 1).Cells(1).Value = xdate.ToShortDateString
+                .Rows(xColumnCount - 1).Cells(2).Value = GünAdıAlUzun(xdate)
 
                 xdate = DateAdd("d", 1, xdate)
 
@@ -247,17 +241,14 @@ Partial Public Class Frm6NöbetYeriBelirleme
     End Sub
     Sub HaftaTarihAlÖgrt(ByVal ilkTRH As String)
         If ilkTRH = "" Then Exit Sub
-        Dim Bulundu As Boolean = False
         With GridNöbetYerleri
             If .Rows.Count <= 0 Then Exit Sub
-            Dim xTarih As String = ilkTRH
             Dim xdate As Date = Convert.ToDateTime(ilkTRH)
             ' Rewinds to Monday so the day columns start on Monday even when the week's first date
             ' falls midweek.
             Do While Weekday(xdate, FirstDayOfWeek.Monday) > 1
                 xdate = DateAdd("d", -1, xdate)
             Loop
-            Dim XGün As String = GünAdıAlUzun(xdate)
             Dim y As Integer
             ' One column per day from the week's Monday, so the number of columns from 3 onward
             ' sets how many days are shown.

@@ -466,7 +466,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
     End Sub
 
     Private Sub Frm6NöbetYeriBelirleme_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        Dim ylk As Integer = Me.Width
         Dim ysk As Integer = Me.Height
         ' The group box takes 4/11.4 of the form width (about 35%) and the full form height; a
         ' 1140-pixel-wide form gives 400.

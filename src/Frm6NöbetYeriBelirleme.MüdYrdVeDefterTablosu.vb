@@ -96,7 +96,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         With GridTarihler
             For r As Integer = 0 To .Rows.Count - 1
                 Dim tar As String = .Rows(r).Cells(1).Value
-                Dim nb As String = .Rows(r).Cells(2).Value
                 For m As Integer = 3 To .ColumnCount - 1
                     Dim Yerİsmi As String = .Columns(m).HeaderText
                     .Rows(r).Cells(m).Value = NöbetciÖgretmenDefter(tar, Yerİsmi)
@@ -157,7 +156,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     With gtext : .HeaderText = GridNöbetYerleri.Rows(satır).Cells(2).Value : .FillWeight = 45 : .ReadOnly = True : .DefaultCellStyle.Font = New Font("Arial", 7) : End With : GridTarihler.Columns.Add(gtext)
 devam:
                 Next
-                gtext = New DataGridViewTextBoxColumn
                 gtext = New DataGridViewTextBoxColumn
                 With gtext : .HeaderText = "NÖBETÇİ MÜDÜR YARDIMCISI" : .FillWeight = 75 : .ReadOnly = True : .DefaultCellStyle.Font = New Font("Arial", 7) : End With : GridTarihler.Columns.Add(gtext)
 

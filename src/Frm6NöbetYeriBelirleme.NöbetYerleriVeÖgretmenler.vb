@@ -158,7 +158,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
             rs.MoveFirst()
             While Not rs.EOF
                 Dim xsıra As Integer = x1.Rows.Count + 1
-                xsıra = x1.Rows.Count + 1
                 Dim i As Integer
                 'Sütün sayısı belirleniyor.
                 i = 1
@@ -202,7 +201,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         'Nöbet Yerleri kutusunun sütün sayısını bulmak için (Pzt, Sal,...Paz) 
         With Me.GridNöbetYerleri
             Dim xsıra As Integer = .Rows.Count + 1
-            xsıra = .Rows.Count + 1
             Dim Newrws As String() = New String() {xsıra.ToString} '- Boş
             .Rows.Add(Newrws)
             .Rows(xsıra - 1).Cells(0).Value = "SIRA"

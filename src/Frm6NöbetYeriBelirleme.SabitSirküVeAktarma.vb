@@ -138,7 +138,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
 ' If the file exists it is deleted; any failure along the way moves on to the next numbered name
 ' (nöbetimzasirküsü1.pdf, then 2, and so on).
 REFILE:
-10:
         PDFPath = Application.StartupPath & "\" & PDFPathDosyaİsmi & Sayac & ".pdf"
         Try
             FileExists = File.Exists(PDFPath)
@@ -158,7 +157,7 @@ REFILE:
 
         Dim doc As New Document(PageSize.A4, 20.0F, 20.0F, 20.0F, 20.0F)
         ' At this point no file exists at PDFPath, so OpenOrCreate always writes a fresh file.
-        PdfWriter.GetInstance(doc, New FileStream(PDFPath.ToString(), FileMode.OpenOrCreate))
+        PdfWriter.GetInstance(doc, New FileStream(PDFPath, FileMode.OpenOrCreate))
 
         Dim Tablo As New PdfPTable(1)
         Tablo.SpacingAfter = 4.0F
@@ -168,26 +167,18 @@ REFILE:
         Dim FontArial As Double = 15
         Dim FontYazı As Double = 7
 
-        'yazı boyutunu ayarla
-        Dim uzunluk As Integer = (doc.PageSize.Height - doc.TopMargin - doc.BottomMargin) / FontArial
         Dim tahoma As BaseFont = BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", BaseFont.IDENTITY_H, BaseFont.EMBEDDED)
 
         Dim FHeader1 As Font = New Font(tahoma, 16, iTextSharp.text.Font.BOLD)
         Dim FHeader2 As Font = New Font(tahoma, 14, iTextSharp.text.Font.BOLD)
-        Dim FHeader3 As Font = New Font(tahoma, 10, iTextSharp.text.Font.NORMAL)
         Dim FHeader4 As Font = New Font(tahoma, 10, iTextSharp.text.Font.BOLD)
         Dim Font0Kk As Font = New Font(tahoma, FontYazı, iTextSharp.text.Font.NORMAL)
-
-        Dim DonemAdı As String = ""
-        Dim Satır As Integer = 1
 
         Dim BaslikOku As String
         Dim Hucre As PdfPCell
 
         BaslikOku = KurumOkulAdı & vbNewLine & " NÖBETÇİ ÖĞRETMEN LİSTESİ"
         Hucre = New PdfPCell(New Phrase(BaslikOku, FHeader2))
-        ' 1 + 4 is middle vertical alignment in iTextSharp; HorizontalAlignment 1 centres and 0
-        ' left-aligns.
         Hucre.VerticalAlignment = Element.ALIGN_MIDDLE
         Hucre.HorizontalAlignment = Element.ALIGN_CENTER
         Hucre.MinimumHeight = 30

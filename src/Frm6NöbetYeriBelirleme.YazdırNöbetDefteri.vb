@@ -29,12 +29,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
             GoTo 10
         End Try
         '-------------------------------------------------------------------
-        Dim toplamSatır As Integer = 0
         ' Runs before the page loop, which reads KurumOkulAdı and KurumMüdür.
         KurumBilgileriYükleme()
-
-        Dim GridController As DataGridView = Me.GridTarihler
-        Dim GridKolonSayısı As Integer = GridController.Columns.Count
 
         Dim SayfaNoSay As Integer = xSayfaNo
         Dim varExcelSayfa As Boolean = False
@@ -45,26 +41,17 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 20, 20)
         ' Once the block above succeeds, this name no longer exists as a file, so OpenOrCreate
         ' starts an empty file.
-        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New IO.FileStream(dosyaAdı.ToString, IO.FileMode.OpenOrCreate))
-        Dim henuz As Double = 20
-        Dim bonoosonra As Double = 8
-        Dim alt = doc.PageSize.Height - doc.TopMargin - doc.BottomMargin
-        ' A4 height less the two 20 pt margins, divided by 20 pt per row, gives about 40 rows.
-        Dim satırlimit As Integer = alt / henuz
+        iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New IO.FileStream(dosyaAdı, IO.FileMode.OpenOrCreate))
         ' This local hides the tahoma field of the same name, and the field is not set here.
         ' IDENTITY_H with an embedded font is what lets Turkish letters such as Ş, Ğ and İ print.
         ' The path is fixed, and nothing here catches a failure to load the font.
         Dim tahoma As iTextSharp.text.pdf.BaseFont = iTextSharp.text.pdf.BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.EMBEDDED)
         Dim tahoma16 As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 16, iTextSharp.text.Font.BOLD)
-        Dim tahoma14 As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 14, iTextSharp.text.Font.BOLD)
-        Dim tahoma10 As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 10, iTextSharp.text.Font.NORMAL)
         Dim tahoma10b As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 10, iTextSharp.text.Font.BOLD)
         Dim tahoma8 As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 8, iTextSharp.text.Font.NORMAL)
         Dim tahoma7 As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 7, iTextSharp.text.Font.NORMAL)
         Dim tahoma7b As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, 7, iTextSharp.text.Font.BOLD)
-        Dim tahomasüslü As iTextSharp.text.Font = New iTextSharp.text.Font(tahoma, bonoosonra, iTextSharp.text.Font.NORMAL)
         Dim tümyazı As String = ""
-        Dim sayfasayısı As Integer = 1
 
         ' Content can only be added after the document is open.
         If Not doc.IsOpen Then
@@ -72,11 +59,11 @@ Partial Public Class Frm6NöbetYeriBelirleme
         End If
         Dim xNöbetTarih As String = ""
         Dim xNöbetGünü As String = ""
-        With GridController
+        With GridTarihler
             For i As Integer = 0 To .Rows.Count - 1
                 ' Per grid row, column 1 is the duty date and column 2 is the day name.
-                xNöbetTarih = GridController.Rows(i).Cells(1).Value
-                xNöbetGünü = GridController.Rows(i).Cells(2).Value
+                xNöbetTarih = .Rows(i).Cells(1).Value
+                xNöbetGünü = .Rows(i).Cells(2).Value
 
 
                 ' Skipped days jump past the page counter and NewPage, so they use no page and no
@@ -583,16 +570,13 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 SayfaNoSay = SayfaNoSay + 1
                 doc.NewPage()
 sonrakiGün:
-50:
             Next i
 
         End With
-        GridController = Nothing
 
         ' The document must be closed before the file is handed to the default PDF viewer.
         doc.Close()
         Process.Start(dosyaAdı)
-100:
     End Sub
 
     Private Sub GridNöbetYerleri_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles GridNöbetYerleri.CellMouseClick

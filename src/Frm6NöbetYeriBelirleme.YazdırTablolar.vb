@@ -110,7 +110,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' Any exception on the way, such as a file held open by a viewer, moves on to the next N.
         ' The loop ends at the first name that did not exist or could be deleted.
         Do
-10:         DsyGzm = Application.StartupPath & "\" & RpDsyAdı & I & ".pdf"
+        DsyGzm = Application.StartupPath & "\" & RpDsyAdı & I & ".pdf"
 
             Try
 
@@ -127,11 +127,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
             End Try
         Loop
 
-        Dim RW = 0
-
         KurumBilgileriYükleme()
 
-        Dim iMax As Integer = GridNöbetTablosu.Rows.Count - 1
         ' Grid column 0 is never printed. Columns 1 to LastC become table columns 0 to LastC - 1.
         Dim LastC As Integer = GridNöbetTablosu.ColumnCount - 1
 
@@ -148,7 +145,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' helpers write to the field, so they cannot add to this document.
         Dim raporum = New Document(PageSize.A4.Rotate(), 20, 20, 20, 20)
 
-        PdfWriter.GetInstance(raporum, New FileStream(DsyGzm.ToString, FileMode.OpenOrCreate))
+        PdfWriter.GetInstance(raporum, New FileStream(DsyGzm, FileMode.OpenOrCreate))
 
         '########################################################################
         '########################################################################
@@ -174,16 +171,12 @@ Partial Public Class Frm6NöbetYeriBelirleme
         'KONTROLLER
         Dim RBG As Double = xSatırYüksekligi
         Dim FontS As Double = xFontSize
-        ' Example: rotated A4 is 595 high, so a row height of 20 gives (595 - 40) / 20 = 27.75,
-        ' which CInt rounds to 28.
-        Dim SayfaAltSınır As Integer = CInt((raporum.PageSize.Height - raporum.TopMargin - raporum.BottomMargin) / RBG) 'Sayfadaki satır sayısı
 
         ' Identity-H encoding with embedding lets the Turkish letters print. The path is fixed, so
         ' Tahoma must exist there.
         Dim tahoma = BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", BaseFont.IDENTITY_H, True)
 
         Dim font16b = New Font(tahoma, 16, iTextSharp.text.Font.BOLD)
-        Dim font14b = New Font(tahoma, 14, iTextSharp.text.Font.BOLD)
         ' In this report font8 and font8b are 10 point despite their names.
         Dim font8 = New Font(tahoma, 10, iTextSharp.text.Font.NORMAL)
         Dim font8b = New Font(tahoma, 10, iTextSharp.text.Font.BOLD)
@@ -196,7 +189,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         '########################################################################
         'BAŞLIK 
         Dim Str As String = ""
-        Dim iColSayacı As Integer = 1
 
         Dim cell As PdfPCell
 
@@ -344,8 +336,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         tablex2.SetWidths(Widths2)
 
-        Dim Str1 = ""
-        Dim Str2 = ""
 
         'BAŞLIK EKLE
         With GridNöbetTablosu
@@ -353,13 +343,12 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 Str = .Columns(K).HeaderText & ""
 
-                cell = New PdfPCell(New Phrase(Str.ToString, fontB))
+                cell = New PdfPCell(New Phrase(Str, fontB))
                 cell.HorizontalAlignment = Element.ALIGN_CENTER
                 cell.VerticalAlignment = Element.ALIGN_MIDDLE
                 cell.MinimumHeight = 30
                 cell.BorderWidth = 0.2
                 tablex2.AddCell(cell)
-20:
             Next
 
         End With
@@ -367,7 +356,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         raporum.Add(tablex2)
 
         'LOOP
-        Dim iRowSayacı = 1
 
         ' Header and body are separate tables with the same Widths2 and the same locked width, so
         ' their columns line up.
@@ -392,10 +380,10 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     Str = .Rows(I).Cells(K).Value & ""
 
                     If K = 1 Then
-                        cell = New PdfPCell(New Phrase(Str.ToString, fontB))
+                        cell = New PdfPCell(New Phrase(Str, fontB))
                         cell.HorizontalAlignment = Element.ALIGN_LEFT
                     Else
-                        cell = New PdfPCell(New Phrase(Str.ToString, fontN))
+                        cell = New PdfPCell(New Phrase(Str, fontN))
                         cell.HorizontalAlignment = Element.ALIGN_CENTER
 
                     End If
@@ -476,7 +464,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' Runs after Close, so the viewer opens a finished file.
         Process.Start(DsyGzm)
 
-100:
     End Sub
 
     'NÖBET AÇIKLAMALARINI VERİ TABANINDAN ÇEKİYOR.
@@ -534,7 +521,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         ' Same naming rule as in YazdirTekTablo, with the prefix nöbettablosu-tümhaftalar.
         Do
-10:         DsyGzm = Application.StartupPath & "\" & RpDsyAdı & I & ".pdf"
+        DsyGzm = Application.StartupPath & "\" & RpDsyAdı & I & ".pdf"
 
             Try
 
@@ -551,8 +538,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
             End Try
         Loop
 
-        Dim RW = 0
-
         KurumBilgileriYükleme()
 
         ' These assign the form fields rather than locals. TümHaftaTabloEkleÖgrt and
@@ -560,7 +545,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' before the week loop calls them.
         raporum = New Document(PageSize.A4, 20, 20, 20, 20)
 
-        PdfWriter.GetInstance(raporum, New FileStream(DsyGzm.ToString, FileMode.OpenOrCreate))
+        PdfWriter.GetInstance(raporum, New FileStream(DsyGzm, FileMode.OpenOrCreate))
 
         '########################################################################
         '########################################################################
@@ -586,8 +571,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Dim FontS As Double = 7
         ' RBG above is half the usable height less 100 points, shared by the grid rows plus one.
         ' Portrait A4 gives (842 - 40) / 2 - 100 = 301; with 10 rows that is 301 / 11, about 27.4,
-        ' passed on as 27. SayfaAltSınır is then 802 / 27.4, rounded to 29.
-        Dim SayfaAltSınır As Integer = CInt((raporum.PageSize.Height - raporum.TopMargin - raporum.BottomMargin) / RBG) 'Sayfadaki satır sayısı
+        ' passed on as 27.
 
 
         tahoma = BaseFont.CreateFont("C:\windows\fonts\tahoma.ttf", BaseFont.IDENTITY_H, True)
@@ -604,7 +588,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         '########################################################################
         '########################################################################
         Dim Str As String = ""
-        Dim iColSayacı As Integer = 1
 
 
         If Not raporum.IsOpen Then
@@ -736,7 +719,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         Process.Start(DsyGzm)
 
-100:
     End Sub
 
     'TÜM HAFTA ÖĞRETMEN TABLO OLUŞTUR
@@ -744,7 +726,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         ' Builds one week's teacher table: title, school, the week name from xHaftaAdi, column
         ' headers, then GridNöbetYerleri rows from 1 on. xRW is the minimum row height.
-        Dim tdRW As Integer = GridNöbetYerleri.Rows.Count
         Dim tdCL As Integer = GridNöbetYerleri.ColumnCount - 1
 
 
@@ -817,7 +798,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         Dim Str = xHaftaAdi
 
-        cell = New PdfPCell(New Phrase(Str.ToString, font10b))
+        cell = New PdfPCell(New Phrase(Str, font10b))
         cell.MinimumHeight = 20
         cell.HorizontalAlignment = Element.ALIGN_CENTER
         cell.VerticalAlignment = Element.ALIGN_MIDDLE
@@ -827,8 +808,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         tableö1.AddCell(cell)
 
 
-        Dim Str1 = ""
-        Dim Str2 = ""
 
         'BAŞLIK EKLE
         With GridNöbetYerleri
@@ -842,7 +821,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     Str = .Columns(K).HeaderText & ""
                 End If
 
-                cell = New PdfPCell(New Phrase(Str.ToString, fontB))
+                cell = New PdfPCell(New Phrase(Str, fontB))
                 cell.HorizontalAlignment = Element.ALIGN_CENTER
                 cell.VerticalAlignment = Element.ALIGN_MIDDLE
                 cell.BackgroundColor = BaseColor.CYAN
@@ -859,7 +838,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         '########################################################################
         '########################################################################
         'LOOP
-        Dim iRowSayacı = 1
 
         With GridNöbetYerleri
 
@@ -880,10 +858,10 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     Str = .Rows(I).Cells(K).Value & ""
 
                     If K = 2 Then
-                        cell = New PdfPCell(New Phrase(Str.ToString, fontB))
+                        cell = New PdfPCell(New Phrase(Str, fontB))
                         cell.HorizontalAlignment = Element.ALIGN_LEFT
                     Else
-                        cell = New PdfPCell(New Phrase(Str.ToString, fontN))
+                        cell = New PdfPCell(New Phrase(Str, fontN))
                         cell.HorizontalAlignment = Element.ALIGN_CENTER
 
                     End If
@@ -910,7 +888,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         ' Builds one row per week for the vice principals on duty: a short label, a title, then
         ' seven day cells from GridNöbetciMüdYrd rows xBaşSatır to xBaşSatır + 6. It uses the same
         ' column count and widths as the teacher table, so the columns line up beneath it.
-        Dim tdRW As Integer = GridNöbetYerleri.Rows.Count
         Dim tdCL As Integer = GridNöbetYerleri.ColumnCount - 1
 
 
@@ -944,8 +921,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         table.SetWidths(widths)
 
         'DÖNGÜ DEĞİŞKENLERİ
-        Dim Str1 = ""
-        Dim Str2 = ""
 
         'GRID TANIMLAMA
         With GridNöbetciMüdYrd
@@ -955,7 +930,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
             ' a second row or leave the last row short.
             Dim Str = "NMY"
 
-            cell = New PdfPCell(New Phrase(Str.ToString, fontN))
+            cell = New PdfPCell(New Phrase(Str, fontN))
             cell.HorizontalAlignment = Element.ALIGN_CENTER
             cell.VerticalAlignment = Element.ALIGN_MIDDLE
             cell.MinimumHeight = xRW
@@ -964,7 +939,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
             Str = "NÖBETÇİ MÜDÜR YARDIMCISI"
 
-            cell = New PdfPCell(New Phrase(Str.ToString, fontB))
+            cell = New PdfPCell(New Phrase(Str, fontB))
             cell.HorizontalAlignment = Element.ALIGN_LEFT
             cell.VerticalAlignment = Element.ALIGN_MIDDLE
             cell.MinimumHeight = xRW
@@ -980,7 +955,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     Str = .Rows(I).Cells(3).Value & ""
                 End If
 
-                cell = New PdfPCell(New Phrase(Str.ToString, fontN))
+                cell = New PdfPCell(New Phrase(Str, fontN))
                 cell.HorizontalAlignment = Element.ALIGN_CENTER
                 cell.VerticalAlignment = Element.ALIGN_MIDDLE
                 cell.MinimumHeight = xRW

@@ -7,7 +7,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' 
 
         Me.Icon = AnaFrm2.Icon
-        Dim w0 As Integer = Me.Width
         Dim h0 As Integer = Me.Height
 
         ' Width is about 35% of the form; for example, a 1140 px form gives 400 px. Height is the
@@ -29,7 +28,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
             .Rows.Clear()
             .Columns.Clear()
             Dim dgvTyearColumn As New DataGridViewTextBoxColumn()
-            dgvTyearColumn = New DataGridViewTextBoxColumn()
             dgvTyearColumn.HeaderText = "SR"
             dgvTyearColumn.FillWeight = 15
             dgvTyearColumn.ReadOnly = True
@@ -93,7 +91,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
             '               '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
 
-            Dim bastarih As Date = Convert.ToDateTime(KurumBasTarih)
             Dim bittarih As Date = Convert.ToDateTime(KurumBitTarih)
             Dim istarih As Date
             Dim pztsibaşi As Date
@@ -142,8 +139,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     .Rows(i - 1).Cells(1).Value = i & ".HAFTA"
                     .Rows(i - 1).Cells(2).Value = pztsibaşi.ToShortDateString
                     .Rows(i - 1).Cells(3).Value = bittarih.ToShortDateString
-
-                    Dim abs As Integer = DateDiff("d", DateValue(pztsibaşi), DateValue(bittarih)) + 1
 
                 End If
 
@@ -274,7 +269,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
             .Rows.Clear()
             .Columns.Clear()
             Dim dgvTyearColumn As New DataGridViewTextBoxColumn()
-            dgvTyearColumn = New DataGridViewTextBoxColumn()
             dgvTyearColumn.HeaderText = "SR"
             dgvTyearColumn.FillWeight = 15
             dgvTyearColumn.ReadOnly = True
@@ -344,7 +338,6 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     Dim sütunNo As Integer = GridMüdYrd.ColumnCount - 1
 
                     Dim dgvTyearColumn1 As New DataGridViewTextBoxColumn()
-                    dgvTyearColumn1 = New DataGridViewTextBoxColumn()
                     dgvTyearColumn1.HeaderText = "MY" & sütunNo
                     dgvTyearColumn1.FillWeight = 60
                     dgvTyearColumn1.ReadOnly = True
