@@ -46,8 +46,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
         Me.GBoxMüdYrd.Enabled = False
         With Me.GridHaftalarDönem
             If .Rows.Count <= 0 Then Exit Sub
-            Dim HaftaNo As String = ""
             Dim TrhBsl As String = ""
+            Dim TrhSon As String = ""
             RBTNenbFalse()
             'Tabloların temizlenmesi : 
             For ColN = 0 To Me.GridHaftalar.ColumnCount - 1
@@ -61,8 +61,8 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     ' Only the first six ticked weeks fill columns 0 to 5 and radio buttons 1 to
                     ' 6. Later ticks are not shown.
                     If Hfta <= 5 Then
-                        HaftaNo = .Rows(SayN).Cells(2).Value.ToString
-                        TrhBsl = .Rows(SayN).Cells(3).Value.ToString
+                        TrhBsl = .Rows(SayN).Cells(2).Value.ToString
+                        TrhSon = .Rows(SayN).Cells(3).Value.ToString
                         .Rows(SayN).DefaultCellStyle.BackColor = Color.Gold
                         Me.GridHaftalar.Columns(Hfta).HeaderText = .Rows(SayN).Cells(1).Value.ToString              'Haftaların Sıra Bilgisi
                         Me.GridHaftalar.Rows(0).Cells(Hfta).Value = .Rows(SayN).Cells(2).Value.ToString             'Haftaların Nöbet Ay Bilgisi
@@ -98,10 +98,10 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 End If
             Next
             '  Nöbet Çizelgesindeki Haftaların Başlangıç Tarihleri:
-            HaftaTarihAlÖgrt(HaftaNo)
-            ' HaftaNo and TrhBsl come from the last shown week. They stay empty strings when no
+            HaftaTarihAlÖgrt(TrhBsl)
+            ' TrhBsl and TrhSon come from the last shown week. They stay empty strings when no
             ' week is ticked.
-            HaftaTarihAlMüdYrd(HaftaNo, TrhBsl)
+            HaftaTarihAlMüdYrd(TrhBsl, TrhSon)
         End With
     End Sub
 

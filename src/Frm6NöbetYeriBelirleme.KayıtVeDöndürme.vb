@@ -179,7 +179,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         With GridNöbetYerleri
 
             Dim xyerno As Integer = 1
-            Dim xguincı As Integer = 1
+            Dim xAralık As Integer = 1
             Dim xilkyer As String = ""
 
             ' Each day column is rotated down one place among usable cells. LightCoral cells are
@@ -191,7 +191,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 NbtGünü = .Columns(xSütun).HeaderText
 
                 xyerno = .Rows.Count - 1
-                xguincı = 1
+                xAralık = 1
                 ' Moves past trailing LightCoral and "x" rows, which keep their place. The value of the
                 ' last other row is the one that wraps to the top.
                 Do
@@ -199,23 +199,23 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     If xyerno > 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += -1 Else Exit Do
                 Loop
 
-                ' xguincı is the distance from the target row xyerno up to the next source row. It
+                ' xAralık is the distance from the target row xyerno up to the next source row. It
                 ' grows past skipped cells and resets to 1 after each move. Row 0 holds dates and
                 ' is never a source.
-                Do While xyerno - xguincı > 0
+                Do While xyerno - xAralık > 0
                     If Not xyerno > 0 Then Exit Do
                     If .Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Then
                         xyerno += -1
-                    ElseIf .Rows(xyerno - xguincı).Cells(xSütun).Style.BackColor = Color.LightCoral Then
-                        xguincı += 1
-                    ElseIf .Rows(xyerno - xguincı).Cells(xSütun).Value = "x" Or .Rows(xyerno - xguincı).Cells(xSütun).Value = "X" Then
-                        xguincı += 1
+                    ElseIf .Rows(xyerno - xAralık).Cells(xSütun).Style.BackColor = Color.LightCoral Then
+                        xAralık += 1
+                    ElseIf .Rows(xyerno - xAralık).Cells(xSütun).Value = "x" Or .Rows(xyerno - xAralık).Cells(xSütun).Value = "X" Then
+                        xAralık += 1
                     ElseIf .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X" Then
                         xyerno += -1
                     Else
-                        .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno - xguincı).Cells(xSütun).Value
-                        .Rows(xyerno - xguincı).Cells(xSütun).Value = ""
-                        xguincı = 1
+                        .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno - xAralık).Cells(xSütun).Value
+                        .Rows(xyerno - xAralık).Cells(xSütun).Value = ""
+                        xAralık = 1
                         xyerno += -1
                         Application.DoEvents()
                     End If
@@ -236,7 +236,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         With GridNöbetYerleri
 
             Dim xyerno As Integer = 1
-            Dim xguincı As Integer = 1
+            Dim xAralık As Integer = 1
             Dim xilkyer As String = ""
 
             ' This mirrors the downward rotation: values move up one usable place and the top
@@ -247,7 +247,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 NbtGünü = .Columns(xSütun).HeaderText
 
                 xyerno = 1
-                xguincı = 1
+                xAralık = 1
                 ' Moves past leading LightCoral and "x" rows, which keep their place. The value of
                 ' the first other row is the one that wraps to the bottom.
                 Do
@@ -255,22 +255,22 @@ Partial Public Class Frm6NöbetYeriBelirleme
                     If xyerno < .Rows.Count - 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += 1 Else Exit Do
                 Loop
 
-                Do While Not (xyerno + xguincı > .Rows.Count - 1)
+                Do While Not (xyerno + xAralık > .Rows.Count - 1)
 
                     If xyerno = .Rows.Count - 1 Then Exit Do
 
                     If .Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Then
                         xyerno += 1
-                    ElseIf .Rows(xyerno + xguincı).Cells(xSütun).Value = "x" Or .Rows(xyerno + xguincı).Cells(xSütun).Value = "X" Then
-                        xguincı += 1
-                    ElseIf .Rows(xyerno + xguincı).Cells(xSütun).Style.BackColor = Color.LightCoral Then
-                        xguincı += 1
+                    ElseIf .Rows(xyerno + xAralık).Cells(xSütun).Value = "x" Or .Rows(xyerno + xAralık).Cells(xSütun).Value = "X" Then
+                        xAralık += 1
+                    ElseIf .Rows(xyerno + xAralık).Cells(xSütun).Style.BackColor = Color.LightCoral Then
+                        xAralık += 1
                     ElseIf .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X" Then
                         xyerno += 1
                     Else
-                        .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno + xguincı).Cells(xSütun).Value
-                        .Rows(xyerno + xguincı).Cells(xSütun).Value = ""
-                        xguincı = 1
+                        .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno + xAralık).Cells(xSütun).Value
+                        .Rows(xyerno + xAralık).Cells(xSütun).Value = ""
+                        xAralık = 1
                         xyerno += 1
                         Application.DoEvents()
                     End If
@@ -291,7 +291,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         With GridNöbetYerleri
 
             Dim xyerno As Integer = 1
-            Dim xguincı As Integer = 1
+            Dim xAralık As Integer = 1
             Dim xilkyer As String = ""
 
             Dim xSütun As Integer = xSütunNo
@@ -299,7 +299,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
             NbtGünü = .Columns(xSütun).HeaderText
 
             xyerno = .Rows.Count - 1
-            xguincı = 1
+            xAralık = 1
             ' Moves past trailing LightCoral and "x" rows, which keep their place. The value of the
             ' last other row is the one that wraps to the top.
             Do
@@ -307,20 +307,20 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 If xyerno > 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += -1 Else Exit Do
             Loop
 
-            Do While xyerno - xguincı > 0
+            Do While xyerno - xAralık > 0
                 If Not xyerno > 0 Then Exit Do
                 If .Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Then
                     xyerno += -1
-                ElseIf .Rows(xyerno - xguincı).Cells(xSütun).Style.BackColor = Color.LightCoral Then
-                    xguincı += 1
-                ElseIf .Rows(xyerno - xguincı).Cells(xSütun).Value = "x" Or .Rows(xyerno - xguincı).Cells(xSütun).Value = "X" Then
-                    xguincı += 1
+                ElseIf .Rows(xyerno - xAralık).Cells(xSütun).Style.BackColor = Color.LightCoral Then
+                    xAralık += 1
+                ElseIf .Rows(xyerno - xAralık).Cells(xSütun).Value = "x" Or .Rows(xyerno - xAralık).Cells(xSütun).Value = "X" Then
+                    xAralık += 1
                 ElseIf .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X" Then
                     xyerno += -1
                 Else
-                    .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno - xguincı).Cells(xSütun).Value
-                    .Rows(xyerno - xguincı).Cells(xSütun).Value = ""
-                    xguincı = 1
+                    .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno - xAralık).Cells(xSütun).Value
+                    .Rows(xyerno - xAralık).Cells(xSütun).Value = ""
+                    xAralık = 1
                     xyerno += -1
                     Application.DoEvents()
                 End If
@@ -340,7 +340,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         With GridNöbetYerleri
 
             Dim xyerno As Integer = 1
-            Dim xguincı As Integer = 1
+            Dim xAralık As Integer = 1
             Dim xilkyer As String = ""
 
             Dim xSütun As Integer = xSütunNo
@@ -348,29 +348,29 @@ Partial Public Class Frm6NöbetYeriBelirleme
             NbtGünü = .Columns(xSütun).HeaderText
 
             xyerno = 1
-            xguincı = 1
+            xAralık = 1
             Do
                 xilkyer = .Rows(xyerno).Cells(xSütun).Value
                 If xyerno < .Rows.Count - 1 AndAlso (.Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Or .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X") Then xyerno += 1 Else Exit Do
             Loop
 
-            Do While Not (xyerno + xguincı > .Rows.Count - 1)
+            Do While Not (xyerno + xAralık > .Rows.Count - 1)
 
                 If xyerno = .Rows.Count - 1 Then Exit Do
 
 
                 If .Rows(xyerno).Cells(xSütun).Style.BackColor = Color.LightCoral Then
                     xyerno += 1
-                ElseIf .Rows(xyerno + xguincı).Cells(xSütun).Value = "x" Or .Rows(xyerno + xguincı).Cells(xSütun).Value = "X" Then
-                    xguincı += 1
-                ElseIf .Rows(xyerno + xguincı).Cells(xSütun).Style.BackColor = Color.LightCoral Then
-                    xguincı += 1
+                ElseIf .Rows(xyerno + xAralık).Cells(xSütun).Value = "x" Or .Rows(xyerno + xAralık).Cells(xSütun).Value = "X" Then
+                    xAralık += 1
+                ElseIf .Rows(xyerno + xAralık).Cells(xSütun).Style.BackColor = Color.LightCoral Then
+                    xAralık += 1
                 ElseIf .Rows(xyerno).Cells(xSütun).Value = "x" Or .Rows(xyerno).Cells(xSütun).Value = "X" Then
                     xyerno += 1
                 Else
-                    .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno + xguincı).Cells(xSütun).Value
-                    .Rows(xyerno + xguincı).Cells(xSütun).Value = ""
-                    xguincı = 1
+                    .Rows(xyerno).Cells(xSütun).Value = .Rows(xyerno + xAralık).Cells(xSütun).Value
+                    .Rows(xyerno + xAralık).Cells(xSütun).Value = ""
+                    xAralık = 1
                     xyerno += 1
                     Application.DoEvents()
                 End If

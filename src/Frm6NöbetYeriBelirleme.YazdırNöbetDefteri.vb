@@ -33,10 +33,10 @@ Partial Public Class Frm6NöbetYeriBelirleme
         KurumBilgileriYükleme()
 
         Dim SayfaNoSay As Integer = xSayfaNo
-        Dim varExcelSayfa As Boolean = False
+        Dim varSayfaNo As Boolean = False
         ' Page numbering is on only for a start number above zero. For example, a start of 5 with
         ' three printed days gives 5, 6 and 7; with 0 the "Sayfa No" cell stays blank.
-        If xSayfaNo > 0 Then varExcelSayfa = True
+        If xSayfaNo > 0 Then varSayfaNo = True
         'A4=595.44ptx841.68pt mm(210x297)
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 20, 20)
         ' Once the block above succeeds, this name no longer exists as a file, so OpenOrCreate
@@ -115,7 +115,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
                 tümyazı = ""
                 ' The integer page number is converted to text for the cell.
-                If varExcelSayfa Then tümyazı = SayfaNoSay
+                If varSayfaNo Then tümyazı = SayfaNoSay
                 celldefteri = New PdfPCell(New Phrase(tümyazı, tahoma10b))
                 celldefteri.VerticalAlignment = Element.ALIGN_MIDDLE
                 celldefteri.HorizontalAlignment = Element.ALIGN_CENTER

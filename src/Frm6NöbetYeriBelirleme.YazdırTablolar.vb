@@ -236,10 +236,10 @@ Partial Public Class Frm6NöbetYeriBelirleme
 
         ' The start date is row 0, column 0 of GridHaftalar, so the grid needs at least one row
         ' here, and two for the end date below.
-        Dim MıdcDegeri = GridHaftalar.Rows(0).Cells(0).Value.ToString
+        Dim BaşlamaTarihi = GridHaftalar.Rows(0).Cells(0).Value.ToString
 
 
-        cell = New PdfPCell(New Phrase(MıdcDegeri, font8b))
+        cell = New PdfPCell(New Phrase(BaşlamaTarihi, font8b))
 
         cell.VerticalAlignment = Element.ALIGN_MIDDLE
 
@@ -257,7 +257,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         tableKurumAdı.AddCell(cell)
 
         'GRİDDEKİ BOŞ OLMAYANLARIN SAYAR.
-        Dim iTarihSay = ""
+        Dim BitişTarihi = ""
         Dim SutunSayısı = 0
         With GridHaftalar
             For I = 0 To .ColumnCount - 1
@@ -267,7 +267,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
                 ' columns; headers "1", "2", "3", "" give 3.
                 If .Columns(I).HeaderText = "" Then
                 Else
-                    iTarihSay = .Rows(1).Cells(I).Value.ToString
+                    BitişTarihi = .Rows(1).Cells(I).Value.ToString
                     SutunSayısı = SutunSayısı + 1
 
                 End If
@@ -276,7 +276,7 @@ Partial Public Class Frm6NöbetYeriBelirleme
         End With
 
 
-        cell = New PdfPCell(New Phrase(iTarihSay, font8b))
+        cell = New PdfPCell(New Phrase(BitişTarihi, font8b))
 
         cell.VerticalAlignment = Element.ALIGN_MIDDLE
 
