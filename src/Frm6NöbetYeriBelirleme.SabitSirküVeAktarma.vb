@@ -443,14 +443,13 @@ REFILE:
                 Dim CumaT As Date = .Rows(0).Cells(7).Value
                 Dim CumartesiT As Date = .Rows(0).Cells(8).Value
                 Dim PazarT As Date = .Rows(0).Cells(9).Value
-                Dim BasTarih As Date = Convert.ToDateTime(GridHaftalar.Rows(0).Cells(0).Value.ToString())
 
                 Dim BitTarih As String = GridHaftalar.Rows(1).Cells(0).Value.ToString()
                 For k As Integer = 0 To GridHaftalar.ColumnCount - 1
                     If GridHaftalar.Rows(1).Cells(k).Value <> "" Then BitTarih = GridHaftalar.Rows(1).Cells(k).Value.ToString
                 Next
                 Dim BitTarihT As Date = Convert.ToDateTime(BitTarih)
-                Dim BasTarihT As Date = BasTarih
+                Dim BasTarihT As Date = Convert.ToDateTime(GridHaftalar.Rows(0).Cells(0).Value.ToString())
                 ' Walks one day at a time from the first week's start date and deletes every date
                 ' that is not one of the seven kept days.
                 While True
@@ -465,7 +464,7 @@ REFILE:
                         rs1 = Nothing
                     End If
                     BasTarihT = DateAdd("d", 1, BasTarihT)
-                    If BasTarihT > Convert.ToDateTime(BitTarihT) Then Exit While
+                    If BasTarihT > BitTarihT Then Exit While
                 End While
             End With
             Call TabloNöbetçiAl()
