@@ -77,8 +77,8 @@ Module dön_nbt_prg_modül
     End Function
 
     ''' <summary>
-    ''' With FirstDayOfWeek.Monday, Monday is 1 and Sunday is 7. The local GünNo and GünAdı hide the
-    ''' module fields, so this function never changes them, unlike GünAdıAl.
+    ''' With FirstDayOfWeek.Monday, Monday is 1 and Sunday is 7. The local GünNo and GünAdı hide
+    ''' the module fields, so this function never changes them, unlike GünAdıAl.
     ''' </summary>
     Public Function GünAdıAlUzun(Tarihx As String)
         Dim GünNo As Integer
